@@ -44,16 +44,12 @@ Public Class Form1
             dtCat = DB.ExecuteQuery(StrSQL)
             DB.Close()
             Label_Count.Text = dtCat.Rows.Count.ToString
-            ' With zero rows the DataSource is not reassigned, though the count label is still set
-            ' to 0.
-            If dtCat.Rows.Count <> 0 Then
-                '明細作成
-                DataGridView1.DataSource = dtCat
-                For i As Integer = 0 To DataGridView1.Columns.Count - 1
-                    ' The grid is read-only, so edits go through the input fields and Save.
-                    DataGridView1.Columns(i).ReadOnly = True
-                Next
-            End If
+            '明細作成
+            DataGridView1.DataSource = dtCat
+            For i As Integer = 0 To DataGridView1.Columns.Count - 1
+                ' The grid is read-only, so edits go through the input fields and Save.
+                DataGridView1.Columns(i).ReadOnly = True
+            Next
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
