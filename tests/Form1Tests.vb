@@ -68,14 +68,6 @@ Public Class Form1Tests
         Return {form.TextBox_No.Text, form.TextBox_Name.Text, form.TextBox_Sex.Text, form.TextBox_Age.Text, form.TextBox_KindCd.Text, form.TextBox_Favorite.Text}
     End Function
 
-    Private Sub Fill(ParamArray values As String())
-        form.TextBox_Name.Text = values(0)
-        form.TextBox_Sex.Text = values(1)
-        form.TextBox_Age.Text = values(2)
-        form.TextBox_KindCd.Text = values(3)
-        form.TextBox_Favorite.Text = values(4)
-    End Sub
-
     <Fact>
     Public Sub J1_StartWithoutDatabaseReportsItAndEnds()
         File.Move(dbFile, dbFile & ".away")
@@ -114,7 +106,11 @@ Public Class Form1Tests
     Public Sub J5_RegisterAddsTheNextNoKeepingQuotesUnlessAnsweredNo()
         SetCat("3,'Tama','F','2','01','fish'", "7,'Mike','M','5','02','milk'")
         Start()
-        Fill("O'Neil", "M", "1", "03", "tuna")
+        form.TextBox_Name.Text = "O'Neil"
+        form.TextBox_Sex.Text = "M"
+        form.TextBox_Age.Text = "1"
+        form.TextBox_KindCd.Text = "03"
+        form.TextBox_Favorite.Text = "tuna"
         Answering(AddressOf form.Button_Save.PerformClick, DialogResult.No)
         Assert.Equal(2, ReadCat().Rows.Count)
         Assert.Equal("O'Neil", form.TextBox_Name.Text)
