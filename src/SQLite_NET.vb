@@ -96,7 +96,8 @@ Public Class SQLite_NET
 
     Public Function BeginTransaction() As Boolean
         Try
-            If Not Open() Then
+            ' A connection that is already open keeps its command and takes the new transaction.
+            If _conn.State <> ConnectionState.Open AndAlso Not Open() Then
                 Return False
             End If
             If _conn.State = ConnectionState.Closed Then

@@ -58,9 +58,9 @@ Public Class SQLite_NETTests
         Assert.True(DB.BeginTransaction())
         DB.ExecuteNonQuery("INSERT INTO T VALUES (1,'Tama')")
         Assert.True(DB.EndTransaction())
-        DB.Close()
         Assert.Equal(1, CountRows())
 
+        ' A second transaction on the still open connection.
         Assert.True(DB.BeginTransaction())
         DB.ExecuteNonQuery("INSERT INTO T VALUES (2,'Mike')")
         Assert.True(DB.Rollback())
