@@ -36,9 +36,8 @@ Public Class Form1
     Private Sub MakeGrid()
         Dim dtCat As DataTable
         Dim StrSQL As String = String.Empty
+        Dim DB As New SQLite_NET(StrDatabasePath)
         Try
-            Dim DB As New SQLite_NET(StrDatabasePath)
-
             StrSQL = "SELECT No,Name,Sex,Age,KindCd,Favorite FROM Cat"
             DB.Open()
             dtCat = DB.ExecuteQuery(StrSQL)
@@ -52,6 +51,8 @@ Public Class Form1
             Next
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            DB.Close()
         End Try
     End Sub
 
@@ -228,6 +229,8 @@ Public Class Form1
             MessageBox.Show(Me, "登録しました。", "完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            DB.Close()
         End Try
     End Sub
 
@@ -276,6 +279,8 @@ Public Class Form1
             MessageBox.Show(Me, "削除しました。", "完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            DB.Close()
         End Try
     End Sub
 #End Region

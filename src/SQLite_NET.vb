@@ -69,6 +69,8 @@ Public Class SQLite_NET
             Throw New Exception(ex.Message)
         Catch ex As Exception
             Throw New Exception(ex.Message)
+        Finally
+            dta.Dispose()
         End Try
 
         Return dt
