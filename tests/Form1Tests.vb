@@ -69,7 +69,7 @@ Public Class Form1Tests
     End Function
 
     <Fact>
-    Public Sub J1_StartWithoutDatabaseReportsItAndEnds()
+    Public Sub StartWithoutDatabaseReportsItAndEnds()
         File.Move(dbFile, dbFile & ".away")
         Try
             Start(DialogResult.OK)
@@ -82,7 +82,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J2_StartListsEveryRowReadOnlyWithTheCount()
+    Public Sub StartListsEveryRowReadOnlyWithTheCount()
         SetCat("1,'Tama','F','2','01','fish'", "2,'Mike','M','5','02','milk'")
         Start()
         Assert.Empty(captions)
@@ -93,7 +93,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J3_J4_DoubleClickFillsTheInputsAndClearEmptiesThem()
+    Public Sub DoubleClickFillsTheInputsAndClearEmptiesThem()
         SetCat("1,'Tama','F','2','01','fish'", "2,'Mike','M','5','02','milk'")
         Start()
         DoubleClickRow(1)
@@ -103,7 +103,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J5_RegisterAddsTheNextNoKeepingQuotesUnlessAnsweredNo()
+    Public Sub RegisterAddsTheNextNoKeepingQuotesUnlessAnsweredNo()
         SetCat("3,'Tama','F','2','01','fish'", "7,'Mike','M','5','02','milk'")
         Start()
         form.TextBox_Name.Text = "O'Neil"
@@ -124,7 +124,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J6_UpdateChangesThePickedRow()
+    Public Sub UpdateChangesThePickedRow()
         SetCat("1,'Tama','F','2','01','fish'", "2,'Mike','M','5','02','milk'")
         Start()
         DoubleClickRow(0)
@@ -137,7 +137,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J7_DeleteNeedsAPickedRowAndEmptiesTheListAfterTheLast()
+    Public Sub DeleteNeedsAPickedRowAndEmptiesTheListAfterTheLast()
         SetCat("5,'Tama','F','2','01','fish'")
         Start()
         Answering(AddressOf form.Button_Delete.PerformClick, DialogResult.OK)
@@ -155,7 +155,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J8_InputIsYellowWhileFocusedAndWhiteAfter()
+    Public Sub InputIsYellowWhileFocusedAndWhiteAfter()
         SetCat()
         Start()
         Assert.Equal(Color.Yellow, form.TextBox_Name.BackColor)
@@ -165,7 +165,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub J9_PlaceholderIsDrawnOnlyOnAnEmptyBox()
+    Public Sub PlaceholderIsDrawnOnlyOnAnEmptyBox()
         SetCat()
         Start()
         Dim box As TextBoxEx = form.TextBox_Favorite
